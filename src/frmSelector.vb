@@ -12,6 +12,7 @@ Public Class frmSelector
             btnGo.Visible = True
         Else
             txtFilename.Text = ""
+            btnGo.Visible = False
         End If
 
     End Sub

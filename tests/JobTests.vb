@@ -86,6 +86,7 @@ Public Class JobTests
         Answer("Cancel")
         selector.btnBrowse.PerformClick()
         Assert.Equal("", selector.txtFilename.Text)
+        Assert.False(selector.btnGo.Visible)
         Dim message = Answer("OK")
         Assert.Null(RunReport("Picture Filename", "C:\A", "r1"))
         Assert.False(message.Enabled)
