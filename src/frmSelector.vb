@@ -31,12 +31,14 @@ Public Class frmSelector
         oList = New frmList
         ' An empty file or empty first line ends silently with no report.
         If sLine = Nothing Then
+            oReader.Close()
             Exit Sub
         End If
         If sLine <> "Media File Locations" Then
             MsgBox("Invalid input file Type" & vbNewLine & vbNewLine & "Please re-enter", MsgBoxStyle.Critical)
             btnGo.Visible = False
             txtFilename.Text = ""
+            oReader.Close()
             Exit Sub
         End If
 
@@ -83,6 +85,7 @@ Public Class frmSelector
                 End If
             End If
         Loop
+        oReader.Close()
         ' Adds the total for the last source, which no later header triggers.
         If chkCount.Checked AndAlso sTemp <> "" Then
             oList.lstDetail.Items.Add(vbTab & vbTab & iCount & " Records using the above source")
