@@ -1,4 +1,5 @@
 Friend Class frmList
+    Private iNextRow As Long ' The list row that the next printed page starts with.
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         SaveFileDialog1.Title = "Specify Save Filename"
@@ -50,7 +51,8 @@ Friend Class frmList
         ' The size is 15 pixels, not points, so row spacing follows the pixel height.
         Dim printFont As New Font("Arial", 15, FontStyle.Regular, GraphicsUnit.Pixel)
         liCount = e.MarginBounds.Height / printFont.GetHeight(e.Graphics)
-        For i = 0 To lstDetail.Items.Count - 1
+        For i = iNextRow To lstDetail.Items.Count - 1
+            If size + 1 > liCount Then Exit For
             bodyText = lstDetail.Items(CInt(i))
             ' Rows are one font height apart from the top margin, e.g. row 3 sits at Top + 3 ×
             ' height.
@@ -58,9 +60,10 @@ Friend Class frmList
             e.Graphics.DrawString(bodyText, printFont, Brushes.Black, intX, setY, New System.Drawing.StringFormat)
             size = size + 1
         Next i
-        ' The loop always leaves i equal to Items.Count, so HasMorePages is False and printing
-        ' ends after this one page.
+        ' A row that would pass the bottom margin stops the page; the next page starts with it.
         e.HasMorePages = i <> lstDetail.Items.Count
+        iNextRow = If(e.HasMorePages, i, 0)
+        printFont.Dispose()
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click

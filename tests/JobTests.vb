@@ -104,9 +104,8 @@ Public Class JobTests
         Assert.Equal(list.lstDetail.Items.Cast(Of String)(), File.ReadAllLines(saved))
     End Sub
 
-    <Fact>
-    Public Sub PrintPutsEachLineOnThePage()
-        Dim list = RunReport("Media File Locations", "", "C:\Pictures", "beach.jpg", "D:\Scans", "receipt.jpg")
+    ' Prints the list on the PDF printer; returns the text of each page, then what follows the last one.
+    Private Shared Function Print(list As frmList) As String()
         Dim folder = Directory.CreateDirectory(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")).FullName
         Dim before = Directory.GetFiles(folder)
         Answer("OK")
@@ -116,7 +115,23 @@ Public Class JobTests
             Threading.Thread.Sleep(500)
         Next
         Dim printed = Directory.GetFiles(folder).Except(before).Single()
-        Assert.Equal(Lines(list.lstDetail.Items.Cast(Of String)()), Lines(Output("pdftotext", "-layout """ & printed & """ -").Split(vbLf)))
+        Return Output("pdftotext", "-layout """ & printed & """ -").Split(ChrW(12))
+    End Function
+
+    <Fact>
+    Public Sub PrintPutsEachLineOnThePageAndCarriesOnWhenItIsFull()
+        Dim list = RunReport("Media File Locations", "", "C:\Pictures", "beach.jpg", "D:\Scans", "receipt.jpg")
+        Dim items = Lines(list.lstDetail.Items.Cast(Of String)())
+        Dim pages = Print(list)
+        Assert.Equal(2, pages.Length)
+        Assert.Equal(items, Lines(pages(0).Split(vbLf)))
+        list.Close()
+        list = RunReport({"Media File Locations", "", "C:\Pictures"}.Concat(Enumerable.Range(1, 80).Select(Function(n) "scan" & n & ".jpg")).ToArray())
+        items = Lines(list.lstDetail.Items.Cast(Of String)())
+        pages = Print(list)
+        Assert.Equal(3, pages.Length)
+        Dim second = Lines(pages(1).Split(vbLf))
+        Assert.Equal(items.Skip(items.Length - second.Length), second)
     End Sub
 
     <Fact>
