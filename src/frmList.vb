@@ -62,7 +62,7 @@ Friend Class frmList
         Next i
         ' A row that would pass the bottom margin stops the page; the next page starts with it.
         e.HasMorePages = i <> lstDetail.Items.Count
-        iNextRow = If(e.HasMorePages, i, 0)
+        iNextRow = i
         printFont.Dispose()
     End Sub
 
@@ -74,6 +74,7 @@ Friend Class frmList
             ' Call ShowDialog.
             If (.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
                 PrintDocument1.PrinterSettings = .PrinterSettings
+                iNextRow = 0
                 PrintDocument1.Print()
             End If
         End With
