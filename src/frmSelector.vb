@@ -25,7 +25,7 @@ Public Class frmSelector
         Dim bUrl As Boolean = False
         Dim sTemp As String = ""
 
-        oReader = New System.IO.StreamReader(openfiledialog1.FileName)
+        oReader = New System.IO.StreamReader(OpenFileDialog1.FileName)
         sLine = oReader.ReadLine
         frmList.Select()
         oList = New frmList
@@ -53,15 +53,15 @@ Public Class frmSelector
             ' Comparing with Nothing also matches an empty line, so blank lines are skipped; at
             ' end of file the loop test then ends the loop.
             If sLine = Nothing OrElse sLine = " " Then Continue Do
-            If InStr(sline, "Picture Filename") Then Continue Do
+            If InStr(sLine, "Picture Filename") Then Continue Do
             ' A line containing ":\" is a source folder; any other line is a record under the
             ' current source. For example, C:\A, r1, r2, D:\B, r3 gives 2 records for C:\A and 1
             ' for D:\B.
             If InStr(sLine, ":\") Then
                 If sTemp = "" Then
                     sTemp = sLine
-                    lstBox.Items.Add(sline)
-                    oList.lstDetail.Items.Add(sline)
+                    lstBox.Items.Add(sLine)
+                    oList.lstDetail.Items.Add(sLine)
                     Continue Do
                 End If
                 ' A repeated source on consecutive headers keeps counting into the same total.
@@ -73,15 +73,15 @@ Public Class frmSelector
                     End If
                     iCount = 0
                     sTemp = sLine
-                    lstBox.Items.Add(sline)
-                    oList.lstDetail.Items.Add(sline)
+                    lstBox.Items.Add(sLine)
+                    oList.lstDetail.Items.Add(sLine)
                     Continue Do
                 End If
             Else
                 If chkCount.Checked Then iCount = iCount + 1
                 If chkDetail.Checked Then
-                    lstBox.Items.Add(sline)
-                    oList.lstDetail.Items.Add(sline)
+                    lstBox.Items.Add(sLine)
+                    oList.lstDetail.Items.Add(sLine)
                 End If
             End If
         Loop
