@@ -22,7 +22,6 @@ Public Class frmSelector
         Dim oReader As System.IO.StreamReader
         Dim sLine As String
         Dim iCount As Integer = 0
-        Dim bUrl As Boolean = False
         Dim sTemp As String = ""
 
         oReader = New System.IO.StreamReader(OpenFileDialog1.FileName)
