@@ -22,7 +22,7 @@ Public Class frmSelector
         Dim oReader As System.IO.StreamReader
         Dim sLine As String
         Dim iCount As Integer = 0
-        Dim sTemp As String = ""
+        Dim sSource As String = ""
 
         oReader = New System.IO.StreamReader(OpenFileDialog1.FileName)
         sLine = oReader.ReadLine
@@ -57,21 +57,21 @@ Public Class frmSelector
             ' current source. For example, C:\A, r1, r2, D:\B, r3 gives 2 records for C:\A and 1
             ' for D:\B.
             If InStr(sLine, ":\") Then
-                If sTemp = "" Then
-                    sTemp = sLine
+                If sSource = "" Then
+                    sSource = sLine
                     lstBox.Items.Add(sLine)
                     oList.lstDetail.Items.Add(sLine)
                     Continue Do
                 End If
                 ' A repeated source on consecutive headers keeps counting into the same total.
-                If sTemp = sLine Then
+                If sSource = sLine Then
                     Continue Do
                 Else
                     If chkCount.Checked Then
                         oList.lstDetail.Items.Add(vbTab & vbTab & iCount & " Records using the above source")
                     End If
                     iCount = 0
-                    sTemp = sLine
+                    sSource = sLine
                     lstBox.Items.Add(sLine)
                     oList.lstDetail.Items.Add(sLine)
                     Continue Do
@@ -86,7 +86,7 @@ Public Class frmSelector
         Loop
         oReader.Close()
         ' Adds the total for the last source, which no later header triggers.
-        If chkCount.Checked AndAlso sTemp <> "" Then
+        If chkCount.Checked AndAlso sSource <> "" Then
             oList.lstDetail.Items.Add(vbTab & vbTab & iCount & " Records using the above source")
         End If
         oList.Show()
