@@ -38,27 +38,27 @@ Friend Class frmList
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim size As Integer
+        Dim row As Integer
         Dim bodyText As String
         Dim i As Long
-        Dim intX As Single = e.MarginBounds.Left
-        Dim intY As Single = e.MarginBounds.Top
-        Dim liCount As Single = 0.0
-        Dim setY As Single = 0.0
+        Dim leftMargin As Single = e.MarginBounds.Left
+        Dim topMargin As Single = e.MarginBounds.Top
+        Dim linesPerPage As Single = 0.0
+        Dim yPos As Single = 0.0
 
-        size = 0
+        row = 0
         i = 0
         ' The size is 15 pixels, not points, so row spacing follows the pixel height.
         Dim printFont As New Font("Arial", 15, FontStyle.Regular, GraphicsUnit.Pixel)
-        liCount = e.MarginBounds.Height / printFont.GetHeight(e.Graphics)
+        linesPerPage = e.MarginBounds.Height / printFont.GetHeight(e.Graphics)
         For i = iNextRow To lstDetail.Items.Count - 1
-            If size + 1 > liCount Then Exit For
+            If row + 1 > linesPerPage Then Exit For
             bodyText = lstDetail.Items(CInt(i))
             ' Rows are one font height apart from the top margin, e.g. row 3 sits at Top + 3 ×
             ' height.
-            setY = intY + (size * printFont.GetHeight(e.Graphics))
-            e.Graphics.DrawString(bodyText, printFont, Brushes.Black, intX, setY, New System.Drawing.StringFormat)
-            size = size + 1
+            yPos = topMargin + (row * printFont.GetHeight(e.Graphics))
+            e.Graphics.DrawString(bodyText, printFont, Brushes.Black, leftMargin, yPos, New System.Drawing.StringFormat)
+            row = row + 1
         Next i
         ' A row that would pass the bottom margin stops the page; the next page starts with it.
         e.HasMorePages = i <> lstDetail.Items.Count
